@@ -43,7 +43,7 @@ Module PrivateProfileString
 
         ' Keeps only the text before the first NUL the API writes, so values of 254 or more
         ' characters come back cut to 254.
-        GetIni = Left(Buffer, InStr(Buffer, Chr$(0)) - 1)
+        GetIni = Left(Buffer, InStr(Buffer, Chr(0)) - 1)
     End Function
 
     Public Sub PutIni(ByVal ApName As String, _
