@@ -6,15 +6,17 @@ Option Explicit On
 Module basPrintForm
 
     ''' <summary>
-    ''' Draws the form as it shows into a bitmap and prints it at the top left of the page's
-    ''' margins, scaled down to fit them when it is larger.
+    ''' Copies the form as it shows on the screen into a bitmap and prints it at the top left of the
+    ''' page's margins, scaled down to fit them when it is larger.
     ''' </summary>
     Public Sub PrintForm(ByVal frmTarget As Form)
 
         Dim bmpForm As New Bitmap(frmTarget.Width, frmTarget.Height)
         Dim docPrint As New System.Drawing.Printing.PrintDocument
 
-        frmTarget.DrawToBitmap(bmpForm, New Rectangle(0, 0, bmpForm.Width, bmpForm.Height))
+        Using g As Graphics = Graphics.FromImage(bmpForm)
+            g.CopyFromScreen(frmTarget.Location, Point.Empty, frmTarget.Size)
+        End Using
 
         docPrint.DocumentName = frmTarget.Text
         AddHandler docPrint.PrintPage,
