@@ -112,11 +112,11 @@ Module basCHGHEX
             ' Positions past 11971 are not treated as double-byte; such a character falls through
             ' to the space and single-byte checks.
             If flagNo > 0 And flagNo <= 11971 Then
-                ' Forward mapping of DBCS table position p: lead = p \ 190 + 0x41, trail = p Mod
-                ' 190 - 1 + 0x40. Position 191 gives "4240", and ebcdicToString maps "4240" back
-                ' to 191.
-                flagNo1 = (flagNo \ 190) + 65
-                flagNo2 = (flagNo Mod 190) - 1 + 64
+                ' Forward mapping of DBCS table position p, the inverse of ebcdicToString's: lead =
+                ' (p - 2) \ 190 + 0x41, trail = (p - 2) Mod 190 + 0x41. Position 192 gives "4241",
+                ' and position 191 gives "41FE".
+                flagNo1 = ((flagNo - 2) \ 190) + 65
+                flagNo2 = ((flagNo - 2) Mod 190) + 65
                 strTemp = Hex(flagNo1) & Hex(flagNo2)
                 ' Position 1 would come out as "4140"; it is written as "4040", the form
                 ' ebcdicToString reads as the full-width space.
