@@ -191,6 +191,18 @@ Public Class frmCHGHEX
 
     End Sub
 
+    Private Sub chkEbcdicVert_Click(sender As Object, e As EventArgs) Handles chkEbcdicVert.Click
+
+        chkCopyAllCheck()
+
+    End Sub
+
+    Private Sub chkJefData_Click(sender As Object, e As EventArgs) Handles chkJefData.Click
+
+        chkCopyAllCheck()
+
+    End Sub
+
     Private Sub chkJefVert_Click(sender As Object, e As EventArgs) Handles chkJefVert.Click
 
         chkCopyAllCheck()
