@@ -20,4 +20,36 @@ Public Class CopyTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DoubleClickAndCopyButtonCopyTheirField()
+        Dim form = StartForm()
+        Try
+            form.txtString.Text = "漢字"
+            PressKey(form, Keys.Enter)
+
+            DoubleClick(form.txtShiftJisData)
+            Assert.Equal("8ABF8E9A", Clipboard.GetText())
+            form.cmdCopyJefVert.PerformClick()
+            Assert.Equal("BCBF" & vbCrLf & "41BA", Clipboard.GetText())
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CtrlCCopiesTheTickedFieldsInOrder()
+        Dim form = StartForm()
+        Try
+            form.txtString.Text = "漢字"
+            PressKey(form, Keys.Enter)
+            Click(form.chkUnicodeData)
+            Click(form.chkString)
+
+            PressKey(form, Keys.Control Or Keys.C)
+            Assert.Equal("漢字" & vbCrLf & vbCrLf & "6F225B57" & vbCrLf & vbCrLf & vbCrLf, Clipboard.GetText())
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
 End Class
