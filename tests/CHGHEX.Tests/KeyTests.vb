@@ -35,7 +35,7 @@ Public Class KeyTests
 
     <Fact>
     Public Sub CtrlPPrintsTheWindowToTheDefaultPrinter()
-        Dim folder = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf"), {})
         Dim form = StartForm()
         Try
