@@ -24,8 +24,7 @@ Public Class CopyTests
     Public Sub DoubleClickAndCopyButtonCopyTheirField()
         Dim form = StartForm()
         Try
-            form.txtString.Text = "漢字"
-            PressKey(form, Keys.Enter)
+            Convert(form, form.rbtString, form.txtString, "漢字")
 
             DoubleClick(form.txtShiftJisData)
             Assert.Equal("8ABF8E9A", Clipboard.GetText())
@@ -40,8 +39,7 @@ Public Class CopyTests
     Public Sub CtrlCCopiesTheTickedFieldsInOrder()
         Dim form = StartForm()
         Try
-            form.txtString.Text = "漢字"
-            PressKey(form, Keys.Enter)
+            Convert(form, form.rbtString, form.txtString, "漢字")
             Click(form.chkUnicodeData)
             Click(form.chkString)
 

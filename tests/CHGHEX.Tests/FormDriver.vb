@@ -22,6 +22,15 @@ Module FormDriver
         Return form
     End Function
 
+    ''' <summary>
+    ''' Chooses the input code, types the text into its field and presses Enter.
+    ''' </summary>
+    Public Sub Convert(form As frmCHGHEX, code As RadioButton, field As TextBox, text As String)
+        code.PerformClick()
+        field.Text = text
+        PressKey(form, Keys.Enter)
+    End Sub
+
     Public Sub Click(control As Control)
         Raise(control, "OnClick", EventArgs.Empty)
     End Sub

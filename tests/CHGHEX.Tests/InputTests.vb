@@ -4,13 +4,6 @@
 ''' </summary>
 Public Class InputTests
 
-    Private Shared Function Convert(form As frmCHGHEX, code As RadioButton, field As TextBox, text As String) As frmCHGHEX
-        code.PerformClick()
-        field.Text = text
-        PressKey(form, Keys.Enter)
-        Return form
-    End Function
-
     ''' <summary>
     ''' 曜 (4BFE) and 玉 (45FD) sit in the last two cells of their lead byte.
     ''' </summary>

@@ -25,8 +25,7 @@ Public Class KeyTests
             Assert.Equal("CHGHEX", product)
             Assert.Equal(Global.CHGHEX.My.Resources.Resources.Description, description)
             Assert.Empty(Application.OpenForms.OfType(Of frmAbout))
-            form.txtString.Text = "A"
-            PressKey(form, Keys.Enter)
+            Convert(form, form.rbtString, form.txtString, "A")
             Assert.Equal("41", form.txtShiftJisData.Text)
         Finally
             form.Close()
@@ -39,8 +38,7 @@ Public Class KeyTests
         Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf"), {})
         Dim form = StartForm()
         Try
-            form.txtString.Text = "漢字"
-            PressKey(form, Keys.Enter)
+            Convert(form, form.rbtString, form.txtString, "漢字")
             Application.DoEvents()
             PressKey(form, Keys.Control Or Keys.P)
 

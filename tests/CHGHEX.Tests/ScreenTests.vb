@@ -32,8 +32,7 @@ Public Class ScreenTests
     Public Sub EscClearsEveryField()
         Dim form = StartForm()
         Try
-            form.txtString.Text = "漢字"
-            PressKey(form, Keys.Enter)
+            Convert(form, form.rbtString, form.txtString, "漢字")
 
             PressKey(form, Keys.Escape)
             For Each field In {form.txtString, form.txtShiftJisData, form.txtShiftJisVert, form.txtJisData, form.txtJisVert,
@@ -53,20 +52,17 @@ Public Class ScreenTests
         Const Added = "▼JIS X 0213:2004で追加された文字があります(変換できません)。"
         Dim form = StartForm()
         Try
-            form.txtString.Text = "A" & Char.ConvertFromUtf32(&H20B9F)
-            PressKey(form, Keys.Enter)
+            Convert(form, form.rbtString, form.txtString, "A" & Char.ConvertFromUtf32(&H20B9F))
             Assert.Equal("2", form.sbrLength.Text)
             Assert.Equal("サロゲートペアを含む", form.sbrSurrogate.Text)
             Assert.Equal(Added, form.lblJIS2004.Text)
 
-            form.txtString.Text = "A" & ChrW(&H301) & "逢"
-            PressKey(form, Keys.Enter)
+            Convert(form, form.rbtString, form.txtString, "A" & ChrW(&H301) & "逢")
             Assert.Equal("2", form.sbrLength.Text)
             Assert.Equal("結合文字を含む", form.sbrSurrogate.Text)
             Assert.Equal(Changed, form.lblJIS2004.Text)
 
-            form.txtString.Text = "逢俱"
-            PressKey(form, Keys.Enter)
+            Convert(form, form.rbtString, form.txtString, "逢俱")
             Assert.Equal(String.Empty, form.sbrSurrogate.Text)
             Assert.Equal(Changed & Added, form.lblJIS2004.Text)
         Finally

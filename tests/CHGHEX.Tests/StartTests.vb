@@ -33,8 +33,7 @@ Public Class StartTests
     Public Sub TypedStringFillsEveryCode()
         Dim form = StartForm()
         Try
-            form.txtString.Text = "Aｱ漢字"
-            PressKey(form, Keys.Enter)
+            Convert(form, form.rbtString, form.txtString, "Aｱ漢字")
 
             Assert.Equal("41B18ABF8E9A", form.txtShiftJisData.Text)
             Assert.Equal("4B8B89" & vbCrLf & "11AFEA", form.txtShiftJisVert.Text)
