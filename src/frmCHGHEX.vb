@@ -283,8 +283,12 @@ Public Class frmCHGHEX
                 oFrmAbout.Dispose()
 
             Case Keys.C ' [Ctrl]+[C]
-                ' Plain C passes through; only Ctrl+C triggers the multi-field copy.
-                If e.Control Then copyProcess()
+                ' Plain C passes through; only Ctrl+C triggers the multi-field copy, and it is
+                ' handled so that the focused text box does not copy its own selection over it.
+                If e.Control Then
+                    copyProcess()
+                    e.Handled = True
+                End If
 
             Case Keys.P ' [Ctrl]+[P] 
                 If e.Control Then basPrintForm.PrintForm(Me)

@@ -43,7 +43,8 @@ Public Class CopyTests
             Click(form.chkUnicodeData)
             Click(form.chkString)
 
-            PressKey(form, Keys.Control Or Keys.C)
+            Assert.Same(form.txtString, form.ActiveControl)
+            Assert.True(PressKey(form, Keys.Control Or Keys.C))
             Assert.Equal("漢字" & vbCrLf & vbCrLf & "6F225B57" & vbCrLf & vbCrLf & vbCrLf, Clipboard.GetText())
         Finally
             form.Close()

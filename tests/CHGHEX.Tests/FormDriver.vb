@@ -41,15 +41,18 @@ Module FormDriver
 
     ''' <summary>
     ''' A key as the form gets it: KeyDown first (KeyPreview is on), then the dialog keys, Enter
-    ''' for the AcceptButton and Esc for the CancelButton.
+    ''' for the AcceptButton and Esc for the CancelButton. Returns whether the form handled the
+    ''' key: one it leaves unhandled goes on to the focused control, and Mono's TextBox then copies
+    ''' its own selection on Ctrl+C.
     ''' </summary>
-    Public Sub PressKey(form As Form, key As Keys)
+    Public Function PressKey(form As Form, key As Keys) As Boolean
         Dim e As New KeyEventArgs(key)
         Raise(form, "OnKeyDown", e)
         If Not e.Handled Then
-            GetType(Form).GetMethod("ProcessDialogKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form, {key})
+            Return CBool(GetType(Form).GetMethod("ProcessDialogKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form, {key}))
         End If
-    End Sub
+        Return True
+    End Function
 
     Private Sub Raise(target As Control, method As String, e As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {e})
