@@ -388,6 +388,10 @@ Public Class frmCHGHEX
         ' Setting the item boxes from code raised no Click, so the master box is synced once here.
         Call chkCopyAllCheck()
 
+        ' Code pages 932 and 50220 come from System.Text.Encoding.CodePages: Mono's own encoder
+        ' throws on a text that begins with a character outside the BMP.
+        System.Text.Encoding.RegisterProvider(System.Text.CodePagesEncodingProvider.Instance)
+
         'テーブルをリソースからメモリに読み込み
         EBCDIC_DBCS_TABLE = My.Resources.PSYS1IBM
         ' Tables are split on CRLF, so the resource text must use CRLF line breaks or each table

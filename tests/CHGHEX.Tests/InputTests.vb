@@ -74,6 +74,8 @@ Public Class InputTests
             Convert(form, form.rbtUnicode, form.txtUnicodeData, "6F22")
             Assert.Equal("漢", form.txtString.Text)
             Assert.Equal("E6BCA2", form.txtUtf8Data.Text)
+            Convert(form, form.rbtUnicode, form.txtUnicodeData, "20B9F")
+            Assert.Equal(Char.ConvertFromUtf32(&H20B9F), form.txtString.Text)
 
             form.txtEscape.Text = "\u"
             Convert(form, form.rbtUnicode, form.txtUnicodeData, "\u6F22\u5B57")

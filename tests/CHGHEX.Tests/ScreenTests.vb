@@ -52,8 +52,8 @@ Public Class ScreenTests
         Const Added = "▼JIS X 0213:2004で追加された文字があります(変換できません)。"
         Dim form = StartForm()
         Try
-            Convert(form, form.rbtString, form.txtString, "A" & Char.ConvertFromUtf32(&H20B9F))
-            Assert.Equal("2", form.sbrLength.Text)
+            Convert(form, form.rbtString, form.txtString, Char.ConvertFromUtf32(&H20B9F))
+            Assert.Equal("1", form.sbrLength.Text)
             Assert.Equal("サロゲートペアを含む", form.sbrSurrogate.Text)
             Assert.Equal(Added, form.lblJIS2004.Text)
 
