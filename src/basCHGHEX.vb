@@ -691,7 +691,9 @@ Module basCHGHEX
                 mojiCount = mojiCount + 2
             End If
             If strBuff1 <> String.Empty Then
-                If strBuff1 <> "?" Then
+                If strBuff1 <> "?" And Len(strBuff1) > 4 Then
+                    utf8ToString = utf8ToString & unicodeHexToString(strBuff1)
+                ElseIf strBuff1 <> "?" Then
                     utf8ToString = utf8ToString & ChrW(Convert.ToInt32(strBuff1, 16))
                 Else
                     blnError = True
@@ -757,11 +759,14 @@ Module basCHGHEX
             strBuff2 = "0" + Mid(strBuff1, 4, 5) + Mid(strBuff1, 11, 6)
         Else
             ' Longer forms keep the four low bits of the lead byte and the six low bits of each
-            ' following byte. "E38182" gives 0011 000001 000010, which is hex 3042.
+            ' following byte, padded on the left with zeros to whole hex digits. "E38182" gives
+            ' 0011 000001 000010, which is hex 3042; "F09F9880" gives 00 0000 011111 011000 000000,
+            ' which is hex 01F600.
             strBuff2 = Mid(strBuff1, 5, 4)
             For mojiCount = 9 To Len(strBuff1) - 7 Step 8
                 strBuff2 = strBuff2 + Mid(strBuff1, mojiCount + 2, 6)
             Next
+            strBuff2 = StrDup((4 - Len(strBuff2) Mod 4) Mod 4, "0") + strBuff2
         End If
         ' Bits go back to hex four at a time; bits past the last full group of four are not
         ' emitted.

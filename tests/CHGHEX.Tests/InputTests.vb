@@ -70,6 +70,8 @@ Public Class InputTests
             Convert(form, form.rbtUtf8, form.txtUtf8Data, "41E6BCA2")
             Assert.Equal("A漢", form.txtString.Text)
             Assert.Equal("418ABF", form.txtShiftJisData.Text)
+            Convert(form, form.rbtUtf8, form.txtUtf8Data, "F0A0AE9F")
+            Assert.Equal(Char.ConvertFromUtf32(&H20B9F), form.txtString.Text)
 
             Convert(form, form.rbtUnicode, form.txtUnicodeData, "6F22")
             Assert.Equal("漢", form.txtString.Text)
