@@ -688,6 +688,7 @@ Module basCHGHEX
             Else
                 ' A pair matching no form is flagged and skipped.
                 blnError = True
+                strBuff1 = String.Empty
                 mojiCount = mojiCount + 2
             End If
             If strBuff1 <> String.Empty Then

@@ -72,6 +72,9 @@ Public Class InputTests
             Assert.Equal("418ABF", form.txtShiftJisData.Text)
             Convert(form, form.rbtUtf8, form.txtUtf8Data, "F0A0AE9F")
             Assert.Equal(Char.ConvertFromUtf32(&H20B9F), form.txtString.Text)
+            Convert(form, form.rbtUtf8, form.txtUtf8Data, "41ZZ42")
+            Assert.Equal("AB", form.txtString.Text)
+            Assert.Equal("変換できないコードが入力されました。", form.sbrStatus.Text)
 
             Convert(form, form.rbtUnicode, form.txtUnicodeData, "6F22")
             Assert.Equal("漢", form.txtString.Text)
