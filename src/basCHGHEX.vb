@@ -46,7 +46,7 @@ Module basCHGHEX
                 strReturn = strReturn & String.Empty
                 blnError = True
             Else
-                strHex = Hex(CStr(bytBuffer(i)))
+                strHex = Right("0" & Hex(CStr(bytBuffer(i))), 2)
                 strReturn = strReturn & strHex
             End If
         Next i
@@ -61,14 +61,16 @@ Module basCHGHEX
         Dim strHex As String = String.Empty
         Dim i As Integer = 0
         Dim mojiCount As Integer
-        ' Code page 50220 emits ISO-2022-JP with escape sequences. Bytes equal to 0x3F are dropped
-        ' here too, without setting blnError.
+        ' Code page 50220 emits ISO-2022-JP with escape sequences. Bytes equal to 0x3F outside a
+        ' double-byte run (from ESC $ to ESC () are dropped here too, without setting blnError.
+        Dim blnKanji As Boolean = False
         Dim bytBuffer() As Byte = System.Text.Encoding.GetEncoding(50220).GetBytes(strString)
         For i = 0 To UBound(bytBuffer, 1)
-            If Hex(CStr(bytBuffer(i))) = "3F" Then
+            If i < UBound(bytBuffer, 1) AndAlso bytBuffer(i) = &H1B Then blnKanji = (bytBuffer(i + 1) = &H24)
+            If Hex(CStr(bytBuffer(i))) = "3F" And Not blnKanji Then
                 strReturn = strReturn & String.Empty
             Else
-                strHex = Hex(CStr(bytBuffer(i)))
+                strHex = Right("0" & Hex(CStr(bytBuffer(i))), 2)
                 strReturn = strReturn & strHex
             End If
         Next i
@@ -274,7 +276,7 @@ Module basCHGHEX
         Dim i As Integer = 0
         Dim bytBuffer() As Byte = System.Text.Encoding.UTF8.GetBytes(strString)
         For i = 0 To UBound(bytBuffer, 1)
-            strHex = Hex(CStr(bytBuffer(i)))
+            strHex = Right("0" & Hex(CStr(bytBuffer(i))), 2)
             strReturn = strReturn & strHex
         Next i
         stringToUtf8 = strReturn
@@ -596,7 +598,7 @@ Module basCHGHEX
                                 mojiBuff2 = mojiBuff2 + &H1
                             End If
                             mojiBuff1 = (mojiBuff1 - &H21) \ 2 + &H81
-                            If mojiBuff1 >= &H9E Then
+                            If mojiBuff1 > &H9F Then
                                 mojiBuff1 = mojiBuff1 + &H40
                             End If
                             strReturn = strReturn & Hex(mojiBuff1) & Hex(mojiBuff2)

@@ -37,6 +37,12 @@ Public Class InputTests
             Assert.Equal("30426F22AFF71", form.txtUnicodeData.Text)
             Assert.Equal(String.Empty, form.sbrStatus.Text)
 
+            ' 人 is 3F4D in JIS, and a tab is one byte below 0x10.
+            Convert(form, form.rbtString, form.txtString, "人" & vbTab)
+            Assert.Equal("906C09", form.txtShiftJisData.Text)
+            Assert.Equal("3F4D09", form.txtJisData.Text)
+            Assert.Equal("E4BABA09", form.txtUtf8Data.Text)
+
             Convert(form, form.rbtShiftJis, form.txtShiftJisData, "82A")
             Assert.Equal(String.Empty, form.txtString.Text)
             Assert.Equal("変換できないコードが入力されました。", form.sbrStatus.Text)
@@ -141,6 +147,7 @@ Public Class InputTests
     Public Sub ShiftJisAndJefHexConvertEachOther()
         Assert.Equal("B0A1", shiftjisHexToJef("889F"))
         Assert.Equal("889F", jefToShiftjis("B0A1"))
+        Assert.Equal("9E40", jefToShiftjis("DBA1"))
     End Sub
 
 End Class
