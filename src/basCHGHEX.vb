@@ -883,14 +883,14 @@ Module basCHGHEX
         Dim intCode1 As Integer
         Dim intCode2 As Integer
         Dim intSurrogate As Integer
-        ' Accepts four to six hex digits. A six-digit value must begin with 0 or 1, which keeps it
+        ' Accepts four to six hex digits. A six-digit value must begin with 0 or 10, which keeps it
         ' at most 10FFFF.
         If Len(strBuff) < 4 Or Len(strBuff) > 6 Then
             blnError = True
             Return strReturn
         End If
         If Len(strBuff) = 6 Then
-            If Mid(strBuff, 1, 1) <> "0" And Mid(strBuff, 1, 1) <> "1" Then
+            If Mid(strBuff, 1, 1) <> "0" And Mid(strBuff, 1, 2) <> "10" Then
                 blnError = True
                 Return strReturn
             End If

@@ -147,7 +147,7 @@ Public Class frmCHGHEX
 
         ' Shown only when Unicode is picked by a click. Selecting it from saved settings at
         ' startup raises no Click, so the startup status is kept.
-        sbrStatus.Text = "【注意】Unicodeの変換はエスケープするか1文字分の16進数(0000-1FFFFF)のみ可能です。結合文字も変換できません。"
+        sbrStatus.Text = "【注意】Unicodeの変換はエスケープするか1文字分の16進数(0000-10FFFF)のみ可能です。結合文字も変換できません。"
 
     End Sub
 
@@ -1132,7 +1132,7 @@ Public Class frmCHGHEX
         ' partial result still feeds the other encodings.
         If blnError = True Then
             If txtString.Text = String.Empty Then
-                sbrStatus.Text = "▲エスケープしない場合、Unicodeは4～6桁の16進数(0000-1FFFFF)を指定してください"
+                sbrStatus.Text = "▲エスケープしない場合、Unicodeは4～6桁の16進数(0000-10FFFF)を指定してください"
                 Exit Sub
             Else
                 sbrStatus.Text = "一部に変換できないコードが入力されました。"
