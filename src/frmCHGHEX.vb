@@ -804,12 +804,11 @@ Public Class frmCHGHEX
 
         ' 16進数以外の文字の行のデータを取り除く
         strPasteData = String.Empty
-        ' A column is kept only when its top-row character is one of the listed hex digits, and
-        ' then both characters of that column are appended. Separator columns such as spaces drop
-        ' out.
+        ' A column is kept only when both its characters are among the listed hex digits, and
+        ' then both are appended. Separator columns such as spaces drop out.
         For intCharNumber As Integer = 1 To Len(strViewVert(0))
             ' 16進数対象文字のみ処理する
-            If InStr(1, "01234567890ABCDEF", Mid(strViewVert(0), intCharNumber, 1)) > 0 And InStr(1, "01234567890ABCDEF", Mid(strViewVert(0), intCharNumber, 1)) > 0 Then
+            If InStr(1, "01234567890ABCDEF", Mid(strViewVert(0), intCharNumber, 1)) > 0 And InStr(1, "01234567890ABCDEF", Mid(strViewVert(1), intCharNumber, 1)) > 0 Then
                 ' 16進数の行へ追加
                 strPasteData = strPasteData & Mid(strViewVert(0), intCharNumber, 1) & Mid(strViewVert(1), intCharNumber, 1)
             End If
