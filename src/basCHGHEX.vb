@@ -1,6 +1,6 @@
 Option Explicit On
 
-Imports system.Text
+Imports System.Text
 
 ''' <summary>
 ''' The lookup tables must be filled before any conversion is called; conversions report failure
@@ -42,11 +42,10 @@ Module basCHGHEX
         For i = 0 To UBound(bytBuffer, 1)
             ' Code page 932 substitutes 0x3F for characters it cannot encode; such bytes are
             ' dropped and flagged.
-            If Hex(CStr(bytBuffer(i))) = "3F" Then
-                strReturn = strReturn & String.Empty
+            If Hex(bytBuffer(i)) = "3F" Then
                 blnError = True
             Else
-                strHex = Right("0" & Hex(CStr(bytBuffer(i))), 2)
+                strHex = Right("0" & Hex(bytBuffer(i)), 2)
                 strReturn = strReturn & strHex
             End If
         Next i
@@ -67,10 +66,8 @@ Module basCHGHEX
         Dim bytBuffer() As Byte = System.Text.Encoding.GetEncoding(50220).GetBytes(strString)
         For i = 0 To UBound(bytBuffer, 1)
             If i < UBound(bytBuffer, 1) AndAlso bytBuffer(i) = &H1B Then blnKanji = (bytBuffer(i + 1) = &H24)
-            If Hex(CStr(bytBuffer(i))) = "3F" And Not blnKanji Then
-                strReturn = strReturn & String.Empty
-            Else
-                strHex = Right("0" & Hex(CStr(bytBuffer(i))), 2)
+            If Hex(bytBuffer(i)) <> "3F" Or blnKanji Then
+                strHex = Right("0" & Hex(bytBuffer(i)), 2)
                 strReturn = strReturn & strHex
             End If
         Next i
@@ -103,12 +100,11 @@ Module basCHGHEX
     Public Function stringToEbcdic(ByVal strString As String) As String
         Dim i As Integer
         Dim flagNo As Integer
-        Dim flagNo1 As Integer
-        Dim flagNo2 As Integer
+        Dim intLead As Integer
+        Dim intTrail As Integer
         Dim strReturn As String = String.Empty
         Dim strTemp As String = String.Empty
 
-        i = 0
         For i = 1 To Len(strString)
             flagNo = EBCDIC_DBCS_TABLE.IndexOf(Mid(strString, i, 1)) + 1
             ' Positions past 11971 are not treated as double-byte; such a character falls through
@@ -117,9 +113,9 @@ Module basCHGHEX
                 ' Forward mapping of DBCS table position p, the inverse of ebcdicToString's: lead =
                 ' (p - 2) \ 190 + 0x41, trail = (p - 2) Mod 190 + 0x41. Position 192 gives "4241",
                 ' and position 191 gives "41FE".
-                flagNo1 = ((flagNo - 2) \ 190) + 65
-                flagNo2 = ((flagNo - 2) Mod 190) + 65
-                strTemp = Hex(flagNo1) & Hex(flagNo2)
+                intLead = ((flagNo - 2) \ 190) + 65
+                intTrail = ((flagNo - 2) Mod 190) + 65
+                strTemp = Hex(intLead) & Hex(intTrail)
                 ' Position 1 would come out as "4140"; it is written as "4040", the form
                 ' ebcdicToString reads as the full-width space.
                 If strTemp = "4140" Then
@@ -154,8 +150,6 @@ Module basCHGHEX
         Dim strReturn As String = String.Empty
         Dim strSBCS As String = String.Empty
 
-        mojiCount = 0
-        stringToJef = String.Empty
         For mojiCount = 1 To Len(strString)
             If Mid(strString, mojiCount, 1) = Space(1) Then
                 strReturn = strReturn & "40"
@@ -196,7 +190,7 @@ Module basCHGHEX
         Dim mojiBuff1 As Integer
         Dim mojiBuff2 As Integer
         Dim strReturn As String
-        Dim strDBCS As String = String.Empty
+        Dim strSBCS As String = String.Empty
 
         mojiCount = 0
         mojiBuff1 = 0
@@ -249,8 +243,8 @@ Module basCHGHEX
                     Else
                         ' shiftjisToEbcdicSbcs returns an empty string for an unmapped byte and
                         ' does not set blnError.
-                        strDBCS = shiftjisToEbcdicSbcs(Mid(strString, mojiCount + 1, 2))
-                        strReturn = strReturn + strDBCS
+                        strSBCS = shiftjisToEbcdicSbcs(Mid(strString, mojiCount + 1, 2))
+                        strReturn = strReturn + strSBCS
                         mojiCount = mojiCount + 2
                     End If
 
@@ -259,8 +253,8 @@ Module basCHGHEX
                     Exit Function
                 End Try
             ElseIf mojiCount + 1 <= Len(strString) Then
-                strDBCS = shiftjisToEbcdicSbcs(Mid(strString, mojiCount + 1, 2))
-                strReturn = strReturn + strDBCS
+                strSBCS = shiftjisToEbcdicSbcs(Mid(strString, mojiCount + 1, 2))
+                strReturn = strReturn + strSBCS
                 mojiCount = mojiCount + 2
             End If
         Loop
@@ -276,7 +270,7 @@ Module basCHGHEX
         Dim i As Integer = 0
         Dim bytBuffer() As Byte = System.Text.Encoding.UTF8.GetBytes(strString)
         For i = 0 To UBound(bytBuffer, 1)
-            strHex = Right("0" & Hex(CStr(bytBuffer(i))), 2)
+            strHex = Right("0" & Hex(bytBuffer(i)), 2)
             strReturn = strReturn & strHex
         Next i
         stringToUtf8 = strReturn
@@ -352,7 +346,7 @@ Module basCHGHEX
                     ' JIS to Shift-JIS for the lead byte: subtract 0x21, keep the low bit as the
                     ' row parity, then halve. For JIS "3021", 0x30 - 0x21 = 0x0F = 00001111,
                     ' parity 1, halved 0000111 = 7.
-                    strBuff1 = Hex(CLng("&H" & strBuff1) - &H21).ToString
+                    strBuff1 = Hex(CLng("&H" & strBuff1) - &H21)
                     strBuff2 = Convert.ToString(Convert.ToInt32(strBuff1, 16), 2)
                     ' The binary text is read as a decimal number only to left-pad it to eight
                     ' digits, so "1111" becomes "00001111" and digit 8 is always the low bit.
@@ -365,21 +359,21 @@ Module basCHGHEX
                         ' Halved rows 0 to 0x1E land on leads from 0x81; higher rows take +0xC1.
                         ' For "3021", 7 + 0x81 = 0x88.
                         Case 0 To &H1E
-                            strBuff1 = Hex(CLng("&H" & strBuff1) + &H81).ToString
+                            strBuff1 = Hex(CLng("&H" & strBuff1) + &H81)
                         Case Else
-                            strBuff1 = Hex(CLng("&H" & strBuff1) + &HC1).ToString
+                            strBuff1 = Hex(CLng("&H" & strBuff1) + &HC1)
                     End Select
                     ' Parity 0 adds 0x1F to the trail byte and then moves it by one when outside
                     ' 0x40-0x7E; parity 1 adds 0x7E, so "3021" gets trail 0x21 + 0x7E = 0x9F and
                     ' the result is "889F".
                     If strDBCS = "0" Then
-                        strBuff3 = Hex(CLng("&H" & strBuff3) + &H1F).ToString
+                        strBuff3 = Hex(CLng("&H" & strBuff3) + &H1F)
                         Select Case CLng("&H" & strBuff3)
                             Case Is < &H40, Is > &H7E
-                                strBuff3 = Hex(CLng("&H" & strBuff3) + &H1).ToString
+                                strBuff3 = Hex(CLng("&H" & strBuff3) + &H1)
                         End Select
                     Else
-                        strBuff3 = Hex(CLng("&H" & strBuff3) + &H7E).ToString
+                        strBuff3 = Hex(CLng("&H" & strBuff3) + &H7E)
                     End If
                     Try
                         ' This Chr call only serves as a check: if it throws, the lead pair is
@@ -410,7 +404,7 @@ Module basCHGHEX
     ''' </summary>
     Public Function ebcdicToString(ByVal strEbcdicData As String) As String
         Dim i As Integer = 0
-        Dim intBuff4 As Integer = 0
+        Dim intTablePos As Integer = 0
         Dim strBuff As String = cleanData(strEbcdicData)
         ebcdicToString = String.Empty
         If Len(strBuff) Mod 2 <> 0 Then
@@ -442,9 +436,9 @@ Module basCHGHEX
                             Dim strString As String = String.Empty
                             ' Single-byte reverse lookup: the character at position n of table 0
                             ' has its two hex digits at position n of tables 1 and 2.
-                            For intBuff4 = 1 To Len(EBCDIC_SBCS_TABLE(0))
-                                If Mid(strBuff, i + 1, 1) = Mid(EBCDIC_SBCS_TABLE(1), intBuff4, 1) And Mid(strBuff, i + 2, 1) = Mid(EBCDIC_SBCS_TABLE(2), intBuff4, 1) Then
-                                    strString = Mid(EBCDIC_SBCS_TABLE(0), intBuff4, 1)
+                            For intTablePos = 1 To Len(EBCDIC_SBCS_TABLE(0))
+                                If Mid(strBuff, i + 1, 1) = Mid(EBCDIC_SBCS_TABLE(1), intTablePos, 1) And Mid(strBuff, i + 2, 1) = Mid(EBCDIC_SBCS_TABLE(2), intTablePos, 1) Then
+                                    strString = Mid(EBCDIC_SBCS_TABLE(0), intTablePos, 1)
                                     Exit For
                                 End If
                             Next
@@ -476,7 +470,7 @@ Module basCHGHEX
         '¸ŞÓİ±¸ŞÙ@·°À°ÊŞÀŞ @
         '------------------------------
         Dim i As Integer = 0
-        Dim intBuff4 As Integer = 0
+        Dim intTablePos As Integer = 0
         Dim strBuff2 As String = String.Empty
         Dim strBuff As String = cleanData(strJef)
         jefToString = String.Empty
@@ -491,12 +485,12 @@ Module basCHGHEX
                 ' Steps over table 1 two digits at a time, and a match needs all four digits.
                 ' Table position k belongs to character (k + 1) \ 2, so k = 5 is the third
                 ' character.
-                For intBuff4 = 1 To Len(JEF_DBCS_TABLE(1)) - 1 Step 2
-                    If Mid(strBuff, i + 1, 1) = Mid(JEF_DBCS_TABLE(1), intBuff4, 1) And _
-                       Mid(strBuff, i + 3, 1) = Mid(JEF_DBCS_TABLE(1), intBuff4 + 1, 1) And _
-                       Mid(strBuff, i + 2, 1) = Mid(JEF_DBCS_TABLE(2), intBuff4, 1) And _
-                       Mid(strBuff, i + 4, 1) = Mid(JEF_DBCS_TABLE(2), intBuff4 + 1, 1) Then
-                        strBuff2 = Mid(JEF_DBCS_TABLE(0), (intBuff4 + 1) \ 2, 1)
+                For intTablePos = 1 To Len(JEF_DBCS_TABLE(1)) - 1 Step 2
+                    If Mid(strBuff, i + 1, 1) = Mid(JEF_DBCS_TABLE(1), intTablePos, 1) And _
+                       Mid(strBuff, i + 3, 1) = Mid(JEF_DBCS_TABLE(1), intTablePos + 1, 1) And _
+                       Mid(strBuff, i + 2, 1) = Mid(JEF_DBCS_TABLE(2), intTablePos, 1) And _
+                       Mid(strBuff, i + 4, 1) = Mid(JEF_DBCS_TABLE(2), intTablePos + 1, 1) Then
+                        strBuff2 = Mid(JEF_DBCS_TABLE(0), (intTablePos + 1) \ 2, 1)
                         Exit For
                     End If
                 Next
@@ -529,7 +523,6 @@ Module basCHGHEX
         Dim strBuff1 As String
         Dim strBuff2 As String = String.Empty
         Dim strBuff3 As String = String.Empty
-        Dim strBuff4 As String
 
         strBuff1 = cleanData(strData)
 
@@ -538,8 +531,7 @@ Module basCHGHEX
             strBuff2 = strBuff2 & Mid(strBuff1, i, 1)
             strBuff3 = strBuff3 & Mid(strBuff1, i + 1, 1)
         Next
-        strBuff4 = strBuff2 & vbCrLf & strBuff3
-        Return strBuff4
+        Return strBuff2 & vbCrLf & strBuff3
     End Function
 
     ''' <summary>
@@ -569,7 +561,7 @@ Module basCHGHEX
         Dim mojiBuff1 As Integer
         Dim mojiBuff2 As Integer
         Dim strReturn As String = String.Empty
-        Dim strDBCS As String
+        Dim strSBCS As String
 
         jefToShiftjis = String.Empty
         Do While i + 1 <= Len(strJef)
@@ -604,8 +596,8 @@ Module basCHGHEX
                             strReturn = strReturn & Hex(mojiBuff1) & Hex(mojiBuff2)
                             i = i + 4
                         Case Else
-                            strDBCS = ebcdicSbcsToShiftjis(Mid(strJef, i + 1, 2))
-                            strReturn = strReturn & strDBCS
+                            strSBCS = ebcdicSbcsToShiftjis(Mid(strJef, i + 1, 2))
+                            strReturn = strReturn & strSBCS
                             i = i + 2
                     End Select
                 Catch ex As Exception
@@ -615,8 +607,8 @@ Module basCHGHEX
             Else
                 ' A trailing two digits are read as one single-byte code.
                 If i + 1 <= Len(strJef) Then
-                    strDBCS = ebcdicSbcsToShiftjis(Mid(strJef, i + 1, 2))
-                    strReturn = strReturn & strDBCS
+                    strSBCS = ebcdicSbcsToShiftjis(Mid(strJef, i + 1, 2))
+                    strReturn = strReturn & strSBCS
                     i = i + 2
                 End If
             End If
@@ -881,8 +873,8 @@ Module basCHGHEX
         Dim strBuff2 As String
         Dim strReturn As String = String.Empty
         Dim intCode1 As Integer
-        Dim intCode2 As Integer
-        Dim intSurrogate As Integer
+        Dim intHighSurrogate As Integer
+        Dim intLowSurrogate As Integer
         ' Accepts four to six hex digits. A six-digit value must begin with 0 or 10, which keeps it
         ' at most 10FFFF.
         If Len(strBuff) < 4 Or Len(strBuff) > 6 Then
@@ -910,9 +902,9 @@ Module basCHGHEX
         ' F600, high = D800 + F600 \ 400 = D83D, low = DC00 + F600 Mod 400 = DE00.
         If Len(strBuff) > 4 Then
             intCode1 = Convert.ToInt32(strBuff, 16) - &H10000
-            intCode2 = &HD800 + intCode1 \ &H400
-            intSurrogate = &HDC00 + intCode1 Mod &H400
-            strReturn = ChrW(intCode2) + ChrW(intSurrogate)
+            intHighSurrogate = &HD800 + intCode1 \ &H400
+            intLowSurrogate = &HDC00 + intCode1 Mod &H400
+            strReturn = ChrW(intHighSurrogate) + ChrW(intLowSurrogate)
         Else
             strReturn = ChrW(Convert.ToInt32(strBuff, 16))
         End If
