@@ -1090,8 +1090,6 @@ Public Class frmCHGHEX
             Else
                 'エスケープ区切り
                 strUnicodeData = Split(txtUnicodeData.Text.Trim, txtEscape.Text.Trim)
-                txtString.Text = String.Empty
-                strTempString = String.Empty
                 txtString.Text = strUnicodeData(0).Trim
                 For i As Integer = 1 To UBound(strUnicodeData)
                     'Unicode先頭に空白などがある場合
@@ -1174,7 +1172,7 @@ Public Class frmCHGHEX
         ' counts 1, and so does a surrogate pair.
         sbrLength.Text = CStr(StringInfo.ParseCombiningCharacters(strTarget).Length)
 
-        Dim tee As System.Globalization.TextElementEnumerator
+        Dim tee As TextElementEnumerator
 
         tee = StringInfo.GetTextElementEnumerator(strTarget)
         tee.Reset()
